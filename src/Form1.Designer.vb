@@ -1,5 +1,21 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Form1
     Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -511,7 +527,7 @@ Partial Class Form1
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(95, 45)
         Me.Label13.TabIndex = 10
-        Me.Label13.Text = "Total" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Music Tracks:"
+        Me.Label13.Text = "Total" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Photos:"
         '
         'PictureBox4
         '
@@ -1879,4 +1895,139 @@ Partial Class Form1
 
     End Sub
 
+    Friend WithEvents TabControl1 As CommonControls.FlatTabControl
+    Friend WithEvents tabSummary As System.Windows.Forms.TabPage
+    Friend WithEvents panelInfoDetails As PodPhone2PC.DoubleBufferredPanel
+    Friend WithEvents tabMedia As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents SplitContainer1 As CommonControls.SplitContainerFix
+    Friend WithEvents tabPhoto As System.Windows.Forms.TabPage
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents colNumber As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colName As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colTime As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colGenre As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colArtist As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colAlbum As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colFileType As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colStars As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colFileSize As System.Windows.Forms.ColumnHeader
+    Friend WithEvents tvPlaylists As System.Windows.Forms.TreeView
+    Friend WithEvents labelSerialNumber As PodPhone2PC.CopyLabel
+    Friend WithEvents labelCapacity As System.Windows.Forms.Label
+    Friend WithEvents labelDeviceName As PodPhone2PC.CopyLabel
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents pbDevice As System.Windows.Forms.PictureBox
+    Friend WithEvents labelFirmware As PodPhone2PC.CopyLabel
+    Friend WithEvents labelModelNumber As PodPhone2PC.CopyLabel
+    Friend WithEvents labelPhoneNumber As PodPhone2PC.CopyLabel
+    Friend WithEvents labelTotalPhotos As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents labelTotalPlaylists As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents labelTotalVideos As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents labelTotalTracks As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents btnPlay As ImageButton
+    Friend WithEvents labelTotal As System.Windows.Forms.Label
+    Friend WithEvents labelPlayed As System.Windows.Forms.Label
+    Friend WithEvents labelPlaying As System.Windows.Forms.Label
+    Friend WithEvents btnMute As ImageButton
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents btnTransferSelected As System.Windows.Forms.Button
+    Friend WithEvents btnSelectInverse As System.Windows.Forms.Button
+    Friend WithEvents btnSelectAll As System.Windows.Forms.Button
+    Friend WithEvents lvTrackImageList As System.Windows.Forms.ImageList
+    Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
+    Friend WithEvents tvAlbums As System.Windows.Forms.TreeView
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents btnPhotoCopyTo As System.Windows.Forms.Button
+    Friend WithEvents btnPhotoSelectInverse As System.Windows.Forms.Button
+    Friend WithEvents btnPhotoSelectAll As System.Windows.Forms.Button
+    Friend WithEvents ilvPhotos As CommonControls.Windows.Forms.ImageListView
+    Friend WithEvents ilPlaylists As System.Windows.Forms.ImageList
+    Friend WithEvents timeSlider As PodPhone2PC.gTrackBar
+    Friend WithEvents sliderVolume As PodPhone2PC.gTrackBar
+    Friend WithEvents btnMaxVolume As ImageButton
+    Friend WithEvents btnMinVolume As ImageButton
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents searchbox As System.Windows.Forms.ToolStripTextBox
+
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents cpCapacity As PodPhone2PC.CapacityProgress
+    Friend WithEvents devFree As System.Windows.Forms.Label
+    Friend WithEvents devUsed As System.Windows.Forms.Label
+    Friend WithEvents PictureBox6 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents btnTransferAll As System.Windows.Forms.Button
+    Friend WithEvents cbDevices As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents lvTracks As PodPhone2PC.BufferedListview
+    Friend WithEvents ctMenuTracks As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CopyToComputerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddToITunesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddIntoITunesPlaylistToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ctMenuPhotos As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents SelectAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CopyToDirectoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyToComputerToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnPhotoTransferAll As Button
+    Friend WithEvents Button1 As Button
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents RegisterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckForUpdatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PreferencesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TransferLogToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VisitOurWebsiteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProductInfoPageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents Panel2 As PodPhone2PC.DoubleBufferredPanel
+    Friend WithEvents splitTracks As CommonControls.SplitContainerFix
+    Friend WithEvents panelTrackInfo As PodPhone2PC.DoubleBufferredPanel
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents DoubleBufferredPanel3 As PodPhone2PC.DoubleBufferredPanel
+    Friend WithEvents ImageButton2 As PodPhone2PC.ImageButton
+    Friend WithEvents ImageButton1 As PodPhone2PC.ImageButton
+    Friend WithEvents tlpTrackInfo As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents infoComments As PodPhone2PC.CopyLabel
+    Friend WithEvents infoType As PodPhone2PC.CopyLabel
+    Friend WithEvents infoFilesize As PodPhone2PC.CopyLabel
+    Friend WithEvents infoBitRate As PodPhone2PC.CopyLabel
+    Friend WithEvents infoDuration As PodPhone2PC.CopyLabel
+    Friend WithEvents infoGenre As PodPhone2PC.CopyLabel
+    Friend WithEvents infoAlbum As PodPhone2PC.CopyLabel
+    Friend WithEvents infoTitle As PodPhone2PC.CopyLabel
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents infoArtist As PodPhone2PC.CopyLabel
+    Friend WithEvents imageTrack As System.Windows.Forms.PictureBox
+    Friend WithEvents DoubleBufferredPanel1 As PodPhone2PC.DoubleBufferredPanel
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents labelStatusTracks As System.Windows.Forms.Label
+    Friend WithEvents trackListViewImagelist As System.Windows.Forms.ImageList
 End Class
