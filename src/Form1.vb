@@ -30,6 +30,10 @@ Public Class Form1
         MusicPlayer.timeSlider = timeSlider
         MusicPlayer.sliderVolume = sliderVolume
         MusicPlayer.Timer1 = Timer1
+        ' Mono draws no line of text that doesn't fit its label whole; the time labels get the
+        ' height their font needs.
+        labelPlayed.Height = labelPlayed.PreferredHeight
+        labelTotal.Height = labelTotal.PreferredHeight
 
         Controls.Add(blankScreen)
         blankScreen.BringToFront()

@@ -294,7 +294,7 @@ Module TracksHandler
 			MsgBox("No selection for transfer.")
 			Exit Sub
 		End If
-		Dim tracks(numTracks) As MobileDeviceManager.iPodTrack
+		Dim tracks(numTracks - 1) As MobileDeviceManager.iPodTrack
 		Dim i = 0
 		For Each item In lvTracks.SelectedIndices()
 			tracks(i) = displayedTracks.Item(CInt(item))

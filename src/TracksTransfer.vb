@@ -204,6 +204,7 @@ Partial Public Class TracksTransfer
             Try
                 Dim phot As MobileDeviceManager.IPodPhoto = devLoader.ArtworkForTrack(track)
                 Dim pphot As New PodPhotoItem(phot)
+                pphot.tag = theDevice
                 If Not phot Is Nothing AndAlso Not pphot.Image Is Nothing Then
                     ' AddArtworkFromFile needs a file path, so the image goes through a temporary
                     ' JPEG. Failures to delete it are ignored.
