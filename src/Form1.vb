@@ -52,7 +52,9 @@ Public Class Form1
 
     Private Sub deviceWatcher_DeviceDisconnected(ByVal device As CMobileDevice) Handles deviceWatcher.DeviceDisconnected
         cbDevices.Items.Remove(device)
-        If device Is currentDevice Then LoadDevice(Nothing)
+        If cbDevices.SelectedItem Is Nothing Then
+            If cbDevices.Items.Count > 0 Then cbDevices.SelectedIndex = 0 Else LoadDevice(Nothing)
+        End If
     End Sub
 
     Private Sub cbDevices_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbDevices.SelectedIndexChanged
@@ -60,16 +62,13 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Shows a device on every tab; Nothing picks another connected one, or shows BlankScreen.
+    ''' Shows a device on every tab, or with Nothing BlankScreen over them.
     ''' </summary>
     Private Sub LoadDevice(ByVal device As CMobileDevice)
         If device Is currentDevice AndAlso device IsNot Nothing Then Exit Sub
         currentDevice = device
         blankScreen.Visible = device Is Nothing
-        If device Is Nothing Then
-            If cbDevices.Items.Count > 0 Then cbDevices.SelectedIndex = 0
-            Exit Sub
-        End If
+        If device Is Nothing Then Exit Sub
         loader = New MediaLoader(device)
         tracksTransfer = New TracksTransfer(loader, device)
         ShowSummary()
