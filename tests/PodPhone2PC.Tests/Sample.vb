@@ -45,3 +45,39 @@ Module Sample
         Next
     End Sub
 End Module
+
+''' <summary>
+''' Choosing in the program's lists as the user does.
+''' </summary>
+Module Choose
+    Sub Playlist(ByVal form As Form1, ByVal name As String)
+        form.tvPlaylists.SelectedNode = form.tvPlaylists.Nodes.Cast(Of TreeNode)().SelectMany(Function(root) root.Nodes.Cast(Of TreeNode)()).First(Function(n) n.Text = name)
+    End Sub
+
+    Function Titles(ByVal form As Form1) As String()
+        Return Enumerable.Range(0, form.lvTracks.VirtualListSize).Select(Function(i) form.lvTracks.Items(i).SubItems(1).Text).ToArray()
+    End Function
+
+    Sub Rows(ByVal form As Form1, ByVal ParamArray indices As Integer())
+        form.lvTracks.SelectedIndices.Clear()
+        For Each i As Integer In indices
+            form.lvTracks.SelectedIndices.Add(i)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Settings for a transfer into a folder of the test's own; returns the folder.
+    ''' </summary>
+    Function TransferSettings(Optional ByVal askForPlaylist As Boolean = False, Optional ByVal sourcePlaylist As Boolean = False, Optional ByVal includeTime As Boolean = False) As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "podphone-out-" & Guid.NewGuid().ToString("N"))
+        With Settings.settings
+            .Defaults()
+            .TracksPath = folder
+            .PhotosPath = Path.Combine(folder, "Photos")
+            .AskForPlaylist = askForPlaylist
+            .AddToSourcePlaylist = sourcePlaylist
+            .IncludeTime = includeTime
+        End With
+        Return folder
+    End Function
+End Module

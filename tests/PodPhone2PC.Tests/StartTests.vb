@@ -1,5 +1,6 @@
 Imports PodPhone2PC
 
+<Collection("Program")>
 Public Class StartTests
     <Fact>
     Sub MainWindowWithoutDeviceShowsBlankScreen()

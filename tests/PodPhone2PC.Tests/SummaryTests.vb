@@ -1,5 +1,6 @@
 Imports PodPhone2PC
 
+<Collection("Program")>
 Public Class SummaryTests
     <Fact>
     Sub DeviceThatComesIsListedAndSummedUpAndOneThatLeavesIsDropped()

@@ -75,3 +75,25 @@ Module UI
         target.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).Invoke(target, New Object() {args})
     End Sub
 End Module
+
+''' <summary>
+''' All tests share the program's one UI thread; after the last one its windows are disposed and
+''' its message loop ends, before the test domain unloads.
+''' </summary>
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramFixture)
+End Class
+
+Public Class ProgramFixture
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.Run(Sub()
+                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                       f.Dispose()
+                   Next
+                   Application.ExitThread()
+               End Sub)
+    End Sub
+End Class
