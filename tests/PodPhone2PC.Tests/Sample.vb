@@ -51,6 +51,7 @@ End Module
 ''' </summary>
 Module Choose
     Sub Playlist(ByVal form As Form1, ByVal name As String)
+        form.TabControl1.SelectedTab = form.tabMedia
         form.tvPlaylists.SelectedNode = form.tvPlaylists.Nodes.Cast(Of TreeNode)().SelectMany(Function(root) root.Nodes.Cast(Of TreeNode)()).First(Function(n) n.Text = name)
     End Sub
 

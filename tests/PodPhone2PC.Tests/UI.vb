@@ -62,7 +62,7 @@ Module UI
     Sub WaitFor(ByVal done As Func(Of Boolean), Optional ByVal what As String = "")
         Dim clock As Stopwatch = Stopwatch.StartNew()
         While Not done()
-            If clock.Elapsed.TotalSeconds > 20 Then Throw New TimeoutException("Waited for " & what)
+            If clock.Elapsed.TotalSeconds > 20 Then Throw New TimeoutException(String.Format("Waited for {0}; messages: {1}; windows: {2}", what, String.Join(" | ", Messages), String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.Name))))
             Application.DoEvents()
             Thread.Sleep(10)
         End While
