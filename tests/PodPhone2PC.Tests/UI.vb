@@ -30,15 +30,17 @@ Module UI
             ready.WaitOne()
         End If
         Dim failure As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
-        host.Invoke(New Action(Sub()
-                                   Try
-                                       Messages.Clear()
-                                       Answer = Nothing
-                                       body()
-                                   Catch ex As Exception
-                                       failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
-                                   End Try
-                               End Sub))
+        Dim work As IAsyncResult = host.BeginInvoke(New Action(Sub()
+                                                                   Try
+                                                                       Messages.Clear()
+                                                                       Answer = Nothing
+                                                                       body()
+                                                                   Catch ex As Exception
+                                                                       failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
+                                                                   End Try
+                                                               End Sub))
+        ' A dialog nobody answers would hold the UI thread for good.
+        If Not work.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("The UI thread is held, by a dialog nobody answered?")
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
@@ -49,9 +51,10 @@ Module UI
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                 f.Close()
             ElseIf Answer IsNot Nothing Then
+                ' Answered after this tick, so that a message box the answer brings gets its own.
                 Dim reply As Action(Of Form) = Answer
                 Answer = Nothing
-                reply(f)
+                host.BeginInvoke(reply, f)
             End If
         Next
     End Sub
@@ -66,6 +69,14 @@ Module UI
             Application.DoEvents()
             Thread.Sleep(10)
         End While
+    End Sub
+
+    ''' <summary>
+    ''' Lets the program run for a while.
+    ''' </summary>
+    Sub Pause(ByVal milliseconds As Integer)
+        Dim clock As Stopwatch = Stopwatch.StartNew()
+        WaitFor(Function() clock.ElapsedMilliseconds >= milliseconds)
     End Sub
 
     ''' <summary>
