@@ -18,6 +18,10 @@ Public Class SummaryTests
                    Assert.Equal(used, form.cpCapacity.Value)
                    Assert.Equal({"5", "0", "2", "2"}, {form.labelTotalTracks.Text, form.labelTotalVideos.Text, form.labelTotalPlaylists.Text, form.labelTotalPhotos.Text})
 
+                   ' The value labels' right-click Copy.
+                   form.labelSerialNumber.OnCopy(New ToolStripMenuItem With {.Tag = form.labelSerialNumber}, EventArgs.Empty)
+                   Assert.Equal("GB013TEST01", Clipboard.GetText())
+
                    Directory.Delete(Path.Combine(Devices, "SampleiPhone"), True)
                    WaitFor(Function() form.cbDevices.Items.Count = 0, "the device to leave")
                    Assert.Null(form.currentDevice)

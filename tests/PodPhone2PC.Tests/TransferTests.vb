@@ -54,14 +54,17 @@ Public Class TransferTests
                    Choose.Playlist(form, "Road Trip")
                    Choose.Rows(form, 0, 1)
                    Dim before As String = Library().ToString()
+                   Settings.settings.FilenamePattern = "$g/$n. $t - $a"
                    form.TransferSongs(GetSelectedTracks(), chosen, False, False)
                    WaitFor(Function() Messages.Count = 1, "the closing message")
                    Assert.Equal("2 track(s) transferred, 2 copied, 0 added into playlists, 0 failed.", Messages(0))
-                   Assert.True(IO.File.Exists(Path.Combine(chosen, "Northern_Sample", "Field_Notes", "1_City_Rain.mp3")))
+                   Assert.True(IO.File.Exists(Path.Combine(chosen, "Rock", "1._City_Rain_-_Northern_Sample.mp3")))
+                   Assert.True(IO.File.Exists(Path.Combine(chosen, "Ambient", "1._Morning_Light_-_The_Test_Tones.mp3")))
                    Assert.Equal(before, Library().ToString())
                    Assert.Equal(iPodTrackStatus.TrackStatusNormal, GetSelectedTracks()(0).Status)
 
                    Messages.Clear()
+                   Settings.settings.FilenamePattern = ""
                    form.AddToITunesToolStripMenuItem.PerformClick()
                    WaitFor(Function() Messages.Count = 1, "the closing message")
                    Assert.Equal("2 track(s) transferred, 2 copied, 0 added into playlists, 0 failed.", Messages(0))
