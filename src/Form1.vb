@@ -281,7 +281,7 @@ Public Class Form1
             BeginInvoke(New Action(Of Object, ActivityEventArgs)(AddressOf transfer_Progress), sender, e)
             Exit Sub
         End If
-        If My.Forms.ActivityController.Visible Then ActivityController.UpdateProgress(e)
+        ActivityController.UpdateProgress(e)
     End Sub
 
     ''' <summary>
