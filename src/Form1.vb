@@ -103,7 +103,7 @@ Public Class Form1
     ''' <summary>
     ''' The grey "Search" is a placeholder: it goes on click and comes back when left empty.
     ''' </summary>
-    Private Sub searchbox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles searchbox.Click
+    Private Sub searchbox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles searchbox.Click, searchbox.Enter
         If searchbox.ForeColor = Color.LightGray Then
             searchbox.Text = ""
             searchbox.ForeColor = Color.Black

@@ -51,7 +51,7 @@ Public Class MediaTests
                    Assert.True(form.searchbox.Visible)
                    Choose.Playlist(form, "Music")
 
-                   form.searchbox.PerformClick()
+                   UI.Raise(form.searchbox, "OnEnter", EventArgs.Empty)
                    Assert.Equal("", form.searchbox.Text)
                    form.searchbox.Text = "NORTHERN"
                    Assert.Equal({"City Rain", "Quiet Hours"}, Titles(form))

@@ -142,6 +142,8 @@ Public Class TransferTests
                    Dim logWindow As Form = Application.OpenForms.Cast(Of Form)().Single(Function(f) f.Text = "Transfer Log")
                    Assert.EndsWith("Failed to copy track: City Rain", logWindow.Controls(0).Text.TrimEnd())
                    logWindow.Close()
+                   ' the log's folder (Application.UserAppDataPath) holds this version: it may not change with each commit
+                   Assert.Equal("1.0.0", Diagnostics.FileVersionInfo.GetVersionInfo(GetType(Form1).Assembly.Location).ProductVersion)
                End Sub)
     End Sub
 
