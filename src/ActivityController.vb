@@ -22,6 +22,7 @@ Public Class ActivityController
     End Sub
 
     Public Sub HideMe()
+        If Owner IsNot Nothing Then RemoveHandler Owner.Move, AddressOf Owner_Moved
         Me.Close()
     End Sub
 

@@ -146,6 +146,7 @@ Public Class CapacityProgress
         End If
 
         'clip path to draw used and border
+        If clipPath IsNot Nothing Then clipPath.Dispose()
         clipPath = New System.Drawing.Drawing2D.GraphicsPath
         Dim dim1 As Integer = Math.Min(Me.Width, Me.Height)
         ' Clamped to half the shorter side and stored back, so Radius later returns the clamped
@@ -162,20 +163,22 @@ Public Class CapacityProgress
 
         If Not used Is Nothing Then
             Dim property2 As Single = currValue
-            ' Fraction of the full control width; MinValue widens the range but is not subtracted
-            ' from the value. Example: Value 25, Min 0, Max 100 on a 705-pixel control gives 0.25,
-            ' so 176 pixels.
-            property2 = property2 / (_maxValue - _minValue)
+            ' Fraction of the full control width: the value's share of the range from MinValue to
+            ' MaxValue, none for an empty range. Example: Value 25, Min 0, Max 100 on a 705-pixel
+            ' control gives 0.25, so 176 pixels.
+            property2 = If(_maxValue = _minValue, 0, (property2 - _minValue) / (_maxValue - _minValue))
             Dim usedWidth As Integer = CInt(Me.Width * property2)
-            Dim brush As New TextureBrush(used, System.Drawing.Drawing2D.WrapMode.Tile)
-            g.FillRectangle(brush, New Rectangle(0, 0, usedWidth, Me.Height))
+            Using brush As New TextureBrush(used, System.Drawing.Drawing2D.WrapMode.Tile)
+                g.FillRectangle(brush, New Rectangle(0, 0, usedWidth, Me.Height))
+            End Using
         End If
 
         ' Clip removed first so the border drawn along the path edge is not cut.
         g.ResetClip()
         If Me.BorderStyle <> BorderStyle.None Then
-            Dim pen As New Pen(Me.ForeColor)
-            g.DrawPath(pen, clipPath)
+            Using pen As New Pen(Me.ForeColor)
+                g.DrawPath(pen, clipPath)
+            End Using
         End If
     End Sub
 

@@ -262,7 +262,7 @@ Public Class Form1
             Exit Sub
         End If
         ActivityController.HideMe()
-        ShowDone(String.Format("Photos copied to {0}.", result))
+        ShowDone(String.Format("Photos copied to {0}, {1} failed.", result, photoTransfer.numOfFailed))
     End Sub
 #End Region
 

@@ -37,9 +37,9 @@ Friend Class PointFConverter
                         temp(1) = "-2.5"
                     End If
 
-                    ' CSng parses with the current culture, e.g. "3, 1.5" gives (3, 1.5) where the
-                    ' decimal separator is a period.
-                    Return New Drawing.PointF(CSng(temp(0).Trim()), CSng(temp(1).Trim()))
+                    ' Numbers are read with a period as decimal separator in every culture, as
+                    ' ConvertTo writes them, e.g. "3, 1.5" gives (3, 1.5).
+                    Return New Drawing.PointF(Single.Parse(temp(0).Trim(), Globalization.CultureInfo.InvariantCulture), Single.Parse(temp(1).Trim(), Globalization.CultureInfo.InvariantCulture))
                 End If
 
             Catch ex As Exception
@@ -62,7 +62,7 @@ Friend Class PointFConverter
         If destinationType Is GetType(String) AndAlso TypeOf value Is Drawing.PointF Then
 
             Dim pt As Drawing.PointF = CType(value, Drawing.PointF)
-            Return String.Format("{0}, {1}", pt.X, pt.Y)
+            Return String.Format(Globalization.CultureInfo.InvariantCulture, "{0}, {1}", pt.X, pt.Y)
 
         End If
 

@@ -3,6 +3,7 @@ Imports MobileDeviceManager
 Public Class PhotoTransfer
 
     Private outputDir As String
+    Public numOfFailed As Integer = 0
     Private devLoader As MediaLoader
 
     Public Event EvtJobProgress(ByVal sender As Object, ByVal e As ActivityEventArgs)
@@ -81,6 +82,8 @@ Public Class PhotoTransfer
                         img.Save(filepath)
                     End If
                 Catch ex As Exception
+                    Helper.EventLogger.Log(String.Format("Failed to copy photo: {0}", aPhoto.Name))
+                    numOfFailed += 1
                 End Try
             End If
         Next

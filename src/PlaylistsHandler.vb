@@ -37,6 +37,7 @@ Public Sub UpdatePlaylists(ByRef loader As MediaLoader)
         Dim libParent As TreeNode
         tvPlaylists.Nodes.Clear()
         devLoader = loader
+        wholeLibrarhPlaylist = Nothing
         libParent = tvPlaylists.Nodes.Add("LIBRARY")
         libParent.ImageIndex = -1
         libParent.BackColor = Drawing.Color.SteelBlue

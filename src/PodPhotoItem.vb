@@ -93,6 +93,7 @@ Public Class PodPhotoItem
                         Try
                             Dim ms As New MemoryStream
                             ms.Write(dcim, 0, dcim.Length)
+                            ms.Position = 0
                             Dim im As New Bitmap(ms)
                             Return im
                         Catch ex As Exception
@@ -115,11 +116,12 @@ Public Class PodPhotoItem
                 Dim offset = If(isThumb, photo.ThumbnailOffset, photo.ImageOffset)
                 Dim bytes As System.Array = loader.readFileAtPath(path, offset, size)
 
-                ' First tries to decode the bytes as an encoded image. If that fails and width and
-                ' height are not both zero, it falls through and treats the bytes as raw pixels.
+                ' First tries to decode the bytes as an encoded image. If that fails and neither
+                ' width nor height is zero, it falls through and treats the bytes as raw pixels.
                 If (((width = 0 Or height = 0) Or size = size2) Or cor = 4006) Then
                     Dim imageBytes4 As New MemoryStream
                     imageBytes4.Write(bytes, 0, bytes.Length)
+                    imageBytes4.Position = 0
                     Try
                         Dim fullsizebitmap As Image = New Bitmap(imageBytes4)
                         If fullsizebitmap IsNot Nothing Then
@@ -131,7 +133,7 @@ Public Class PodPhotoItem
                             End If
                         End If
                     Catch ex As Exception
-                        If width = 0 AndAlso height = 0 Then
+                        If width = 0 Or height = 0 Then
                             Return Nothing
                         End If
                     End Try

@@ -672,7 +672,14 @@ Module TracksHandler
 		If boxImagesPath Is Nothing Then Return Nothing
 		If awCache.ContainsKey(track.Location) Then
 			Dim awFilePath As String = Path.Combine(boxImagesPath, awCache(track.Location))
-			Return New Bitmap(awFilePath)
+			' A cleared cache drops the entry, so the artwork is looked up and cached again.
+			If File.Exists(awFilePath) Then
+				' Copied, so the cache file is closed again.
+				Using cached As New Bitmap(awFilePath)
+					Return New Bitmap(cached)
+				End Using
+			End If
+			awCache.Remove(track.Location)
 		End If
 		Return Nothing
 	End Function

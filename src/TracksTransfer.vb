@@ -207,12 +207,15 @@ Partial Public Class TracksTransfer
                 pphot.tag = theDevice
                 If Not phot Is Nothing AndAlso Not pphot.Image Is Nothing Then
                     ' AddArtworkFromFile needs a file path, so the image goes through a temporary
-                    ' JPEG. Failures to delete it are ignored.
-                    Dim path As String = My.Computer.FileSystem.GetTempFileName() & ".jpg"
+                    ' JPEG beside the empty file GetTempFileName makes. Failures to delete them are
+                    ' ignored.
+                    Dim tempName As String = My.Computer.FileSystem.GetTempFileName()
+                    Dim path As String = tempName & ".jpg"
                     pphot.Image.Save(path, System.Drawing.Imaging.ImageFormat.Jpeg)
                     iTrack.AddArtworkFromFile(path)
                     Try
                         System.IO.File.Delete(path)
+                        System.IO.File.Delete(tempName)
                     Catch ex As Exception
                     End Try
                 End If

@@ -94,7 +94,11 @@ Public Class MediaTests
                    Choose.Rows(form, 2)
                    Assert.Equal(New Size(160, 160), form.imageTrack.Image.Size)
 
-                   ' Shown again from the cache.
+                   ' Shown again from the cache, and once the cache is cleared.
+                   Choose.Rows(form, 1)
+                   Assert.Equal(Color.FromArgb(200, 40, 40), Color.FromArgb(CType(form.imageTrack.Image, Bitmap).GetPixel(9, 1).ToArgb()))
+                   TracksHandler.ClearAWCache()
+                   Choose.Rows(form, 2)
                    Choose.Rows(form, 1)
                    Assert.Equal(Color.FromArgb(200, 40, 40), Color.FromArgb(CType(form.imageTrack.Image, Bitmap).GetPixel(9, 1).ToArgb()))
                End Sub)

@@ -25,7 +25,7 @@ Public Class PhotoTests
                    Assert.Equal(1, form.ilvPhotos.SelectedItems.Count)
                    form.Button1.PerformClick()
                    WaitFor(Function() Messages.Count = 1, "the closing message")
-                   Assert.Equal("Photos copied to " & photos & ".", Messages(0))
+                   Assert.Equal("Photos copied to " & photos & ", 0 failed.", Messages(0))
                    Messages.Clear()
                    form.Button1.PerformClick()
                    WaitFor(Function() Messages.Count = 1, "the closing message")
@@ -35,6 +35,14 @@ Public Class PhotoTests
                        Assert.Equal(Color.FromArgb(240, 220, 130), Color.FromArgb(beach.GetPixel(10, 60).ToArgb()))
                    End Using
                    Assert.True(IO.File.Exists(Path.Combine(photos, "Holiday", "Beach.jpg")))
+
+                   ' A photo that can't be saved is counted and logged as failed.
+                   Directory.CreateDirectory(Path.Combine(photos, "Holiday", "Beach (2).jpg"))
+                   Messages.Clear()
+                   form.Button1.PerformClick()
+                   WaitFor(Function() Messages.Count = 1, "the closing message")
+                   Assert.Equal("Photos copied to " & photos & ", 1 failed.", Messages(0))
+                   Assert.EndsWith("Failed to copy photo: Beach" & Environment.NewLine, IO.File.ReadAllText(Helper.EventLogger.LogPath))
 
                    form.btnPhotoSelectInverse.PerformClick()
                    Assert.Equal(0, form.ilvPhotos.SelectedItems.Count)

@@ -34,6 +34,16 @@ Public Class PlayerTests
                    DoubleClickRow(form, 2)
                    Assert.Equal("City Rain - Northern Sample", form.labelPlaying.Text)
                    Assert.Equal("00:00:00", form.labelPlayed.Text)
+
+                   ' The sliders' points read back as written where the decimal separator is a comma.
+                   Dim converter As ComponentModel.TypeConverter = ComponentModel.TypeDescriptor.GetProperties(form.timeSlider)("SliderFocalPt").Converter
+                   Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                   Try
+                       Assert.Equal(New PointF(0.5, 1.25), converter.ConvertFrom(converter.ConvertTo(New PointF(0.5, 1.25), GetType(String))))
+                   Finally
+                       Threading.Thread.CurrentThread.CurrentCulture = culture
+                   End Try
                End Sub)
     End Sub
 

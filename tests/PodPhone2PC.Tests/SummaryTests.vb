@@ -18,9 +18,25 @@ Public Class SummaryTests
                    Assert.Equal(used, form.cpCapacity.Value)
                    Assert.Equal({"5", "0", "2", "2"}, {form.labelTotalTracks.Text, form.labelTotalVideos.Text, form.labelTotalPlaylists.Text, form.labelTotalPhotos.Text})
 
-                   ' The value labels' right-click Copy.
+                   ' The value labels' right-click Copy; an empty one has nothing to copy.
                    form.labelSerialNumber.OnCopy(New ToolStripMenuItem With {.Tag = form.labelSerialNumber}, EventArgs.Empty)
                    Assert.Equal("GB013TEST01", Clipboard.GetText())
+                   form.labelPhoneNumber.Text = ""
+                   form.labelPhoneNumber.OnCopy(New ToolStripMenuItem With {.Tag = form.labelPhoneNumber}, EventArgs.Empty)
+                   Assert.Equal("GB013TEST01", Clipboard.GetText())
+
+                   ' The capacity bar fills the value's share of its range; an empty range fills none.
+                   Dim drawn = Function(min As Long, max As Long, value As Long)
+                                   form.cpCapacity.MinValue = min
+                                   form.cpCapacity.MaxValue = max
+                                   form.cpCapacity.Value = value
+                                   Dim bar As New Bitmap(form.cpCapacity.Width, form.cpCapacity.Height)
+                                   form.cpCapacity.DrawToBitmap(bar, New Rectangle(Point.Empty, bar.Size))
+                                   Return Enumerable.Range(0, bar.Width).Select(Function(x) bar.GetPixel(x, bar.Height \ 2).ToArgb()).ToArray()
+                               End Function
+                   Assert.Equal(drawn(0, 100, 50), drawn(50, 150, 100))
+                   Assert.NotEqual(drawn(50, 150, 100), drawn(50, 150, 150))
+                   Assert.Equal(drawn(0, 100, 0), drawn(100, 100, 100))
 
                    Directory.Delete(Path.Combine(Devices, "SampleiPhone"), True)
                    WaitFor(Function() form.cbDevices.Items.Count = 0, "the device to leave")
