@@ -36,7 +36,8 @@ Public Class SummaryTests
                                End Function
                    Assert.Equal(drawn(0, 100, 50), drawn(50, 150, 100))
                    Assert.NotEqual(drawn(50, 150, 100), drawn(50, 150, 150))
-                   Assert.Equal(drawn(0, 100, 0), drawn(100, 100, 100))
+                   ' Drawn last with the minimum back at 0, which the next device's summary leaves as it is.
+                   Assert.Equal(drawn(100, 100, 100), drawn(0, 100, 0))
 
                    Directory.Delete(Path.Combine(Devices, "SampleiPhone"), True)
                    WaitFor(Function() form.cbDevices.Items.Count = 0, "the device to leave")
