@@ -43,7 +43,7 @@ Module Helper
     ''' <summary>
     ''' The path itself when no file is there, else the first free "name (N).ext" beside it.
     ''' </summary>
-    Function increamentFilename(ByVal filepath As String) As String
+    Function incrementFilename(ByVal filepath As String) As String
         Dim candidate As String = filepath
         Dim n As Integer = 1
         While File.Exists(candidate)

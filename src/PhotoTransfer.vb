@@ -29,7 +29,7 @@ Public Class PhotoTransfer
             Dim path As String = Helper.CombinePath(outDir, filename & defExt)
             If Not IsWithinFolder(outDir, path, False) Then Return ""
             System.IO.Directory.CreateDirectory(outDir)
-            filepath = Helper.increamentFilename(path)
+            filepath = Helper.incrementFilename(path)
             If Not IsWithinFolder(outDir, filepath, False) Then Return ""
         Catch ex As Exception : Return "" : End Try
         Return filepath
@@ -55,8 +55,8 @@ Public Class PhotoTransfer
         RaiseEvent EvtJobProgress(Me, aargs)
         aargs = NewActivityEventArgs("", 0, 0, False, True)
         RaiseEvent EvtTaskProgress(Me, aargs)
-        Dim transerThread As Threading.Thread = New Threading.Thread(AddressOf TransferProc)
-        transerThread.Start(photos)
+        Dim transferThread As Threading.Thread = New Threading.Thread(AddressOf TransferProc)
+        transferThread.Start(photos)
     End Sub
 
     Private Sub TransferProc(ByVal photos As PodPhotoItem())

@@ -10,7 +10,7 @@ Module PlaylistsHandler
     Public WithEvents tvPlaylists As TreeView
 
     Private devLoader As MediaLoader = Nothing
-    Private wholeLibrarhPlaylist As iPodPlaylist
+    Private wholeLibraryPlaylist As iPodPlaylist
 
     Public Const PlaylistMovieImageIndex = 1
     Public Const PlaylistMusicImageIndex = 2
@@ -37,7 +37,7 @@ Public Sub UpdatePlaylists(ByRef loader As MediaLoader)
         Dim libParent As TreeNode
         tvPlaylists.Nodes.Clear()
         devLoader = loader
-        wholeLibrarhPlaylist = Nothing
+        wholeLibraryPlaylist = Nothing
         libParent = tvPlaylists.Nodes.Add("LIBRARY")
         libParent.ImageIndex = -1
         libParent.BackColor = Drawing.Color.SteelBlue
@@ -48,7 +48,7 @@ Public Sub UpdatePlaylists(ByRef loader As MediaLoader)
             ' root can load the whole library.
             If pl.IsHidden Then
                 If pl.Type = iPodPlaylistType.iPodPlaylistTypeLibrary Then
-                    wholeLibrarhPlaylist = pl
+                    wholeLibraryPlaylist = pl
                 End If
             Else
                 If pl.TrackIDs.Length = 0 AndAlso pl.Type <> iPodPlaylistType.iPodPlaylistTypeMusic Then
@@ -66,7 +66,7 @@ Public Sub UpdatePlaylists(ByRef loader As MediaLoader)
         Next
         ' Clicking the LIBRARY root loads the kept library playlist. If the tag is Nothing,
         ' AfterSelect loads nothing.
-        libParent.Tag = wholeLibrarhPlaylist
+        libParent.Tag = wholeLibraryPlaylist
         libParent.Expand()
         ' The PLAYLISTS root appears whenever the device reports user playlists, even if all of
         ' them are hidden and it ends up with no children.

@@ -61,9 +61,7 @@ Partial Public Class TracksTransfer
         relative = tmp & System.IO.Path.GetExtension(track.Location)
         filepath = Helper.CombinePath(outputDir, relative)
         Console.WriteLine(relative)
-        Dim bytes As Byte() = System.Text.Encoding.UTF8.GetBytes(relative)
-        Dim result As String = System.Text.Encoding.ASCII.GetString(bytes)
-        Return Helper.increamentFilename(filepath)
+        Return Helper.incrementFilename(filepath)
     End Function
 
     Private Sub ConfirmPath(ByVal path As String)
