@@ -2,8 +2,6 @@ Imports MobileDeviceManager
 Imports System.IO
 Imports System.Drawing.Imaging
 Imports PixelFormat = System.Drawing.Imaging.PixelFormat
-Imports System.Resources
-Imports System.Runtime
 
 ''' <summary>
 ''' Wraps one device photo and decodes its full image and thumbnail on first access. The field tag
@@ -82,14 +80,14 @@ Public Class PodPhotoItem
         SyncLock theLock
 
             If Not photo Is Nothing Then
-                Dim loader As IMobileDevice = tag
+                Dim device As IMobileDevice = tag
                 ' DCIM photos have no thumbnail here. Their full image is the whole file decoded
                 ' as an encoded image.
                 If photo.IsDCIM Then
                     If isThumb Then
                         Return Nothing
                     Else
-                        Dim dcim As System.Array = loader.contentsOfFileAtPath(photo.ImagePath)
+                        Dim dcim As System.Array = device.contentsOfFileAtPath(photo.ImagePath)
                         Try
                             Dim ms As New MemoryStream
                             ms.Write(dcim, 0, dcim.Length)
@@ -114,16 +112,16 @@ Public Class PodPhotoItem
 
                 Dim path = If(isThumb, photo.ThumbPath, photo.ImagePath)
                 Dim offset = If(isThumb, photo.ThumbnailOffset, photo.ImageOffset)
-                Dim bytes As System.Array = loader.readFileAtPath(path, offset, size)
+                Dim bytes As System.Array = device.readFileAtPath(path, offset, size)
 
                 ' First tries to decode the bytes as an encoded image. If that fails and neither
                 ' width nor height is zero, it falls through and treats the bytes as raw pixels.
                 If (((width = 0 Or height = 0) Or size = size2) Or cor = 4006) Then
-                    Dim imageBytes4 As New MemoryStream
-                    imageBytes4.Write(bytes, 0, bytes.Length)
-                    imageBytes4.Position = 0
+                    Dim encodedStream As New MemoryStream
+                    encodedStream.Write(bytes, 0, bytes.Length)
+                    encodedStream.Position = 0
                     Try
-                        Dim fullsizebitmap As Image = New Bitmap(imageBytes4)
+                        Dim fullsizebitmap As Image = New Bitmap(encodedStream)
                         If fullsizebitmap IsNot Nothing Then
 
                             Return fullsizebitmap
@@ -180,11 +178,11 @@ Public Class PodPhotoItem
                 End Select
 
 
-                Dim rect2 As New Rectangle(0, 0, neww, newh)
+                Dim rect As New Rectangle(0, 0, neww, newh)
 
-                Dim imageBytes3 As New Bitmap(neww, newh, formatp)
+                Dim rawBitmap As New Bitmap(neww, newh, formatp)
 
-                Dim data As Imaging.BitmapData = imageBytes3.LockBits(rect2, ImageLockMode.ReadWrite, formatp)
+                Dim data As Imaging.BitmapData = rawBitmap.LockBits(rect, ImageLockMode.ReadWrite, formatp)
                 ' This is the total byte count: stride times rows. The stride is rounded up to 4
                 ' bytes, so 101 pixels at 16 bpp gives 202 bytes rounded to 204. Device rows are
                 ' assumed to use that same stride.
@@ -195,8 +193,8 @@ Public Class PodPhotoItem
                 ' copy never writes past the locked buffer.
                 Dim copyLength As Integer = Math.Min(rowSize, rgbValues.Length)
                 System.Runtime.InteropServices.Marshal.Copy(rgbValues, 0, data.Scan0, copyLength)
-                imageBytes3.UnlockBits(data)
-                Return imageBytes3
+                rawBitmap.UnlockBits(data)
+                Return rawBitmap
 
             Else
                 Return Nothing
