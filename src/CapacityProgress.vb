@@ -148,10 +148,10 @@ Public Class CapacityProgress
         'clip path to draw used and border
         If clipPath IsNot Nothing Then clipPath.Dispose()
         clipPath = New System.Drawing.Drawing2D.GraphicsPath
-        Dim dim1 As Integer = Math.Min(Me.Width, Me.Height)
+        Dim shorterSide As Integer = Math.Min(Me.Width, Me.Height)
         ' Clamped to half the shorter side and stored back, so Radius later returns the clamped
         ' value. Example: 705x39 with Radius 30 gives Min(30, 19.5), rounded to 20.
-        corner = CInt(Math.Min(corner, dim1 / 2))
+        corner = CInt(Math.Min(corner, shorterSide / 2))
         ' The corner value is the arc's bounding-box size, so it acts as a diameter.
         clipPath.AddArc(0, 0, corner, corner, 180, 90)
         ' Minus 1 keeps the right and bottom arcs inside the drawable area.
@@ -162,12 +162,12 @@ Public Class CapacityProgress
         g.SetClip(clipPath)
 
         If Not used Is Nothing Then
-            Dim property2 As Single = currValue
+            Dim fraction As Single = currValue
             ' Fraction of the full control width: the value's share of the range from MinValue to
             ' MaxValue, none for an empty range. Example: Value 25, Min 0, Max 100 on a 705-pixel
             ' control gives 0.25, so 176 pixels.
-            property2 = If(_maxValue = _minValue, 0, (property2 - _minValue) / (_maxValue - _minValue))
-            Dim usedWidth As Integer = CInt(Me.Width * property2)
+            fraction = If(_maxValue = _minValue, 0, (fraction - _minValue) / (_maxValue - _minValue))
+            Dim usedWidth As Integer = CInt(Me.Width * fraction)
             Using brush As New TextureBrush(used, System.Drawing.Drawing2D.WrapMode.Tile)
                 g.FillRectangle(brush, New Rectangle(0, 0, usedWidth, Me.Height))
             End Using
