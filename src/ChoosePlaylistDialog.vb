@@ -77,7 +77,7 @@ Public Class ChoosePlaylistDialog
             End If
         Next
 
-        Dim p = itunes.CreatePlaylist(plName)
+        itunes.CreatePlaylist(plName)
 
         fillListBox()
 

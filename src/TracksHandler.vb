@@ -540,7 +540,7 @@ Module TracksHandler
 
 
 	'Loader
-    Class OTABufferStream
+    Class MemoryFileAbstraction
         Implements TagLib.File.IFileAbstraction
 
         Private m_stream As MemoryStream
@@ -590,7 +590,7 @@ Module TracksHandler
 			Try
 				' 204800 bytes is 200 KB of the file start.
 				Dim filebytes() As Byte = Form1.currentDevice.readFileAtPath(track.Location, 0, 204800)
-				Dim file_handle As New TagLib.Mpeg.AudioFile(New OTABufferStream(filebytes))
+				Dim file_handle As New TagLib.Mpeg.AudioFile(New MemoryFileAbstraction(filebytes))
 				Dim id3v2tag As TagLib.Tag = file_handle.GetTag(TagLib.TagTypes.Id3v2)
 				' ID3v2 is tried first, then APE.
 				If id3v2tag Is Nothing Then
@@ -609,8 +609,8 @@ Module TracksHandler
 			'Mp4
 			Try
 				' 2048 * 1000 = 2,048,000 bytes of the file start.
-				Dim filebytes() As Byte = Form1.currentDevice.readFileAtPath(track.Location, 0, 0 + 2048 * 1000)
-				Dim file_handler As New TagLib.Mpeg4.File(New OTABufferStream(filebytes))
+				Dim filebytes() As Byte = Form1.currentDevice.readFileAtPath(track.Location, 0, 2048 * 1000)
+				Dim file_handler As New TagLib.Mpeg4.File(New MemoryFileAbstraction(filebytes))
 				Dim id3v2tag As TagLib.Tag = file_handler.GetTag(TagLib.TagTypes.Apple)
 				If id3v2tag IsNot Nothing AndAlso id3v2tag.Pictures.Length > 0 Then
 					'Tag exists and this file is taged with cover pictures
@@ -623,10 +623,10 @@ Module TracksHandler
 			End Try
 		ElseIf (trackExtension.ToLower() = ".aac") Then
 
-			'Try reading this file as a PQD paring (like AAC)
+			'Try reading this file as a raw AAC (ADTS) stream
 			Try
 				Dim filebytes() As Byte = Form1.currentDevice.readFileAtPath(track.Location, 0, 204800)
-				Dim file_handle As New TagLib.Aac.File(New OTABufferStream(filebytes))
+				Dim file_handle As New TagLib.Aac.File(New MemoryFileAbstraction(filebytes))
 				Dim id3v2tag As TagLib.Tag = file_handle.GetTag(TagLib.TagTypes.Id3v2)
 				If id3v2tag Is Nothing Then
 					id3v2tag = file_handle.GetTag(TagLib.TagTypes.Ape)
